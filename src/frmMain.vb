@@ -59,7 +59,7 @@ Public Class frmMain
         lblStato.Text = "Crezione cartella sul server ..."
         Try
             ' The folder is the month item and year, e.g. bustepaga_medicibase/Marzo-2014.
-            Dim request As Net.FtpWebRequest = Net.WebRequest.Create("ftp://203.0.113.10/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem)
+            Dim request As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem)
             request.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
             request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
             request.UseBinary = True
@@ -94,7 +94,7 @@ Public Class frmMain
         End If
 
         lblStato.Text = "Upload del file sul server ..."
-        Dim ftpRequest As Net.FtpWebRequest = Net.WebRequest.Create("ftp://203.0.113.10/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & filename)
+        Dim ftpRequest As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & filename)
         ftpRequest.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
         ftpRequest.Proxy = Nothing
         ftpRequest.Method = System.Net.WebRequestMethods.Ftp.UploadFile
@@ -163,7 +163,7 @@ Public Class frmMain
         Dim totalbytes1 As Integer = 0
         Dim buffersize1 As Integer = 0
 
-        Dim ftpRequest2 As Net.FtpWebRequest = Net.WebRequest.Create("ftp://203.0.113.10/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & "convertito.txt")
+        Dim ftpRequest2 As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & "convertito.txt")
         ftpRequest2.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
         ftpRequest2.Method = System.Net.WebRequestMethods.Ftp.UploadFile
         ftpRequest2.UseBinary = True
@@ -209,7 +209,12 @@ Public Class frmMain
         lblStato.Text = "Processo di Upload e Conversione effettuato ..."
         pbUpload.Value = 0
 
-        Call Process.Start("http://www.staffportal.example/index.php?mod=dipendenti")
+        ' Mono non apre un URL con Process.Start(url): su Unix lo passa a xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Call Process.Start("xdg-open", "http://www.staffportal.example/index.php?mod=dipendenti")
+        Else
+            Call Process.Start("http://www.staffportal.example/index.php?mod=dipendenti")
+        End If
         Me.Close()
     End Sub
 
