@@ -49,9 +49,10 @@ Public Class frmMain
             Exit Sub
         End If
 
-        ' DoEvents in the upload loops lets clicks through while this runs. Choosing a new file
-        ' re-enables the button through txtFile_TextChanged.
+        ' DoEvents in the upload loops lets clicks through while this runs: Scegli stays disabled too,
+        ' so that no new file re-enables Upload through txtFile_TextChanged before it ends.
         btnUpload.Enabled = False
+        btnScegli.Enabled = False
 
         Dim filename As String = Path.GetFileName(txtFile.Text)
 
@@ -60,16 +61,19 @@ Public Class frmMain
         Try
             ' The folder is the month item and year, e.g. bustepaga_medicibase/Marzo-2014.
             Dim request As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem)
-            request.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
+            request.Credentials = New System.Net.NetworkCredential(My.Settings.UtenteFtp, My.Settings.PasswordFtp)
             request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
             request.UseBinary = True
             request.Proxy = Nothing
             request.KeepAlive = False
-            Call request.GetResponse()
-        Catch ex As Exception
-            ' Any failure here, not only an existing folder, lands in this branch, and the handler
-            ' carries on.
+            Call request.GetResponse().Close()
+        Catch ex As Net.WebException When TypeOf ex.Response Is Net.FtpWebResponse AndAlso CType(ex.Response, Net.FtpWebResponse).StatusCode = Net.FtpStatusCode.ActionNotTakenFileUnavailable
             lblStato.Text = "La cartella esiste già ..."
+        Catch ex As Exception
+            Call MsgBox("Impossibile creare la cartella sul server: " & ex.Message)
+            btnUpload.Enabled = True
+            btnScegli.Enabled = True
+            Exit Sub
         End Try
 
         'upload del file
@@ -87,6 +91,7 @@ Public Class frmMain
             p.StartInfo.Arguments = Chr(34) & txtFile.Text & Chr(34) & " output " & Chr(34) & "medicibase11012013.pdf" & Chr(34)
             p.StartInfo.WorkingDirectory = Application.StartupPath
             p.StartInfo.FileName = Application.StartupPath & "/pdftk.exe"
+            File.Delete(Application.StartupPath & "\medicibase11012013.pdf")
             p.Start()
             p.WaitForExit()
 
@@ -95,7 +100,7 @@ Public Class frmMain
 
         lblStato.Text = "Upload del file sul server ..."
         Dim ftpRequest As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & filename)
-        ftpRequest.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
+        ftpRequest.Credentials = New System.Net.NetworkCredential(My.Settings.UtenteFtp, My.Settings.PasswordFtp)
         ftpRequest.Proxy = Nothing
         ftpRequest.Method = System.Net.WebRequestMethods.Ftp.UploadFile
         ftpRequest.UseBinary = True
@@ -105,33 +110,35 @@ Public Class frmMain
         Try
 
             Dim byteFile = File.ReadAllBytes(filenameUpload)
-            Dim stream = ftpRequest.GetRequestStream
+            Using stream = ftpRequest.GetRequestStream
 
-            Dim buffersize As Integer = (byteFile.Length / 100)
-            Dim remainder As Integer = byteFile.Length - (buffersize * 100)
+                Dim buffersize As Integer = (byteFile.Length / 100)
+                Dim remainder As Integer = byteFile.Length - (buffersize * 100)
 
-            Dim totalBytes As Integer = 0
+                Dim totalBytes As Integer = 0
 
-            pbUpload.Maximum = 100
-            For i As Integer = 1 To 100
-                If totalBytes + buffersize > byteFile.Length Then
-                    buffersize = byteFile.Length - totalBytes
-                End If
-                stream.Write(byteFile, totalBytes, buffersize)
-                totalBytes += buffersize
-                pbUpload.Value = i
-                Application.DoEvents()
-            Next
+                pbUpload.Maximum = 100
+                For i As Integer = 1 To 100
+                    If totalBytes + buffersize > byteFile.Length Then
+                        buffersize = byteFile.Length - totalBytes
+                    End If
+                    stream.Write(byteFile, totalBytes, buffersize)
+                    totalBytes += buffersize
+                    pbUpload.Value = i
+                    Application.DoEvents()
+                Next
 
-            If remainder > 0 Then stream.Write(byteFile, totalBytes, remainder)
+                If remainder > 0 Then stream.Write(byteFile, totalBytes, remainder)
 
-            stream.Close()
-            stream.Dispose()
+                stream.Close()
+                stream.Dispose()
+            End Using
             pbUpload.Value = 0
         Catch ex As Exception
-            ' After this message the handler still reports the upload as done and goes on to
-            ' convert.
             Call MsgBox("Impossibile aprire il file...")
+            btnUpload.Enabled = True
+            btnScegli.Enabled = True
+            Exit Sub
         End Try
         lblStato.Text = "Upload effettuato ..."
 
@@ -139,7 +146,8 @@ Public Class frmMain
         File.WriteAllBytes(Application.StartupPath & "\pdftotext.exe", My.Resources.pdftotext)
         Dim flag As Boolean = False
         Try
-            If File.Exists(Application.StartupPath & "\" & filename) = False Then
+            ' Copied unless it was chosen in this folder: a copy left by an earlier run is overwritten.
+            If String.Equals(Path.GetDirectoryName(txtFile.Text), Application.StartupPath, StringComparison.OrdinalIgnoreCase) = False Then
                 flag = True
                 File.Copy(txtFile.Text, Application.StartupPath & "\" & filename, True)
             End If
@@ -164,7 +172,7 @@ Public Class frmMain
         Dim buffersize1 As Integer = 0
 
         Dim ftpRequest2 As Net.FtpWebRequest = Net.WebRequest.Create("ftp://" & My.Settings.ServerFtp & "/public_html/admin/bustepaga" & dirBusta & "/" & cmbMese.SelectedItem & "-" & cmbAnno.SelectedItem & "/" & "convertito.txt")
-        ftpRequest2.Credentials = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
+        ftpRequest2.Credentials = New System.Net.NetworkCredential(My.Settings.UtenteFtp, My.Settings.PasswordFtp)
         ftpRequest2.Method = System.Net.WebRequestMethods.Ftp.UploadFile
         ftpRequest2.UseBinary = True
         ftpRequest2.Proxy = Nothing
@@ -172,28 +180,35 @@ Public Class frmMain
 
         'repetitivo e doppione della funzione sopra ma è necessario per l'upload della seconda richiesta.
         Dim number2() As Byte
+        Dim convertitoCaricato As Boolean = True
 
-        ' This read and the second upload are outside any Try, so a missing convertito.txt raises
-        ' an exception before the cleanup below.
-        number2 = File.ReadAllBytes(Application.StartupPath & "/convertito.txt")
-        Dim stream2 = ftpRequest2.GetRequestStream
-        buffersize1 = number2.Length / 100
-        pbUpload.Maximum = 100
+        ' Without convertito.txt (pdftotext failed) or with a failed upload, the cleanup below still
+        ' runs, and the window stays open.
+        Try
+            number2 = File.ReadAllBytes(Application.StartupPath & "/convertito.txt")
+            Using stream2 = ftpRequest2.GetRequestStream
+                buffersize1 = number2.Length / 100
+                pbUpload.Maximum = 100
 
-        For i As Integer = 1 To 100
-            If totalbytes1 + buffersize1 > number2.Length Then
-                buffersize1 = number2.Length - totalbytes1
-            End If
-            stream2.Write(number2, totalbytes1, buffersize1)
-            totalbytes1 += buffersize1
-            pbUpload.Value = i
-            Application.DoEvents()
-        Next
+                For i As Integer = 1 To 100
+                    If totalbytes1 + buffersize1 > number2.Length Then
+                        buffersize1 = number2.Length - totalbytes1
+                    End If
+                    stream2.Write(number2, totalbytes1, buffersize1)
+                    totalbytes1 += buffersize1
+                    pbUpload.Value = i
+                    Application.DoEvents()
+                Next
 
-        If totalbytes1 < number2.Length Then stream2.Write(number2, totalbytes1, number2.Length - totalbytes1)
+                If totalbytes1 < number2.Length Then stream2.Write(number2, totalbytes1, number2.Length - totalbytes1)
 
-        stream2.Close()
-        stream2.Dispose()
+                stream2.Close()
+                stream2.Dispose()
+            End Using
+        Catch ex As Exception
+            Call MsgBox("Impossibile caricare il file convertito...")
+            convertitoCaricato = False
+        End Try
 
         'cancellazione dei file temporanei
         If flag = True Then
@@ -206,6 +221,11 @@ Public Class frmMain
         File.Delete(Application.StartupPath & "/pdftk.exe")
         File.Delete(Application.StartupPath & "/libiconv2.dll")
         File.Delete(Application.StartupPath & "/medicibase11012013.pdf")
+        If convertitoCaricato = False Then
+            btnUpload.Enabled = True
+            btnScegli.Enabled = True
+            Exit Sub
+        End If
         lblStato.Text = "Processo di Upload e Conversione effettuato ..."
         pbUpload.Value = 0
 

@@ -33,6 +33,8 @@ Public Class ServerFtp
             End Try
         Next
         My.MySettings.Default("ServerFtp") = "127.0.0.1:" & porta
+        My.MySettings.Default("UtenteFtp") = "FTP_USER"
+        My.MySettings.Default("PasswordFtp") = "FTP_PASSWORD"
         Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
         Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", RegistroBrowser)

@@ -7,13 +7,12 @@ Public Class UploadTest
         Me.server = server
     End Sub
 
-    ''' <summary>Sceglie Marzo e il PDF di prova nella finestra principale aperta dal login e preme "Upload PDF".</summary>
-    Private Function Carica() As frmMain
+    ''' <summary>Sceglie Marzo e il file nella finestra principale aperta dal login, preme "Upload PDF" e restituisce il titolo del messaggio mostrato, se c'è.</summary>
+    Private Function Carica(ByVal file As String) As String
         Dim f = My.MyProject.Forms.frmMain
         f.cmbMese.SelectedItem = "Marzo"
-        f.txtFile.Text = pdf
-        f.btnUpload.PerformClick()
-        Return f
+        f.txtFile.Text = file
+        Return ChiudiDialogo(AddressOf f.btnUpload.PerformClick)
     End Function
 
     <Theory>
@@ -21,11 +20,14 @@ Public Class UploadTest
     <InlineData("veterinari", "PASSWORD_PLACEHOLDER_4", "rbVeterinari", "bustepaga_veterinari")>
     Public Sub UploadEConversione(ByVal utente As String, ByVal password As String, ByVal categoria As String, ByVal cartella As String)
         Dim mese As String = Path.Combine(server.Radice, "public_html", "admin", cartella, "Marzo-" & Date.Today.Year)
-        ' La seconda volta la cartella del mese esiste già e l'upload va avanti lo stesso.
+        ' La seconda volta la cartella del mese esiste già e l'upload va avanti lo stesso, e una copia
+        ' rimasta da un'esecuzione interrotta non prende il posto del PDF scelto.
         For volta As Integer = 1 To 2
             File.Delete(server.RegistroBrowser)
+            If volta = 2 Then File.WriteAllText(Path.Combine(Application.StartupPath, "busta.pdf"), "copia rimasta")
             Accedi(utente, password, categoria)
-            Dim f = Carica()
+            Dim f = My.MyProject.Forms.frmMain
+            Assert.Null(Carica(pdf))
             Assert.Equal("Processo di Upload e Conversione effettuato ...", f.lblStato.Text)
             Assert.True(f.IsDisposed)
             Dim caricato = File.ReadAllBytes(Path.Combine(mese, "busta.pdf"))
@@ -53,9 +55,29 @@ Public Class UploadTest
         Dim f = My.MyProject.Forms.frmMain
         f.Show()
         Dim prima = Directory.GetFileSystemEntries(server.Radice, "*", SearchOption.AllDirectories)
-        Assert.NotNull(ChiudiDialogo(Sub() Carica()))
+        Assert.NotNull(Carica(pdf))
         Assert.Equal(prima, Directory.GetFileSystemEntries(server.Radice, "*", SearchOption.AllDirectories))
         Assert.True(f.btnUpload.Enabled)
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ConversioneNonRiuscitaLasciaLaFinestraAperta()
+        Dim nonPdf As String = server.Radice & ".nonpdf"
+        File.WriteAllText(nonPdf, "non è un PDF")
+        Accedi("veterinari", "PASSWORD_PLACEHOLDER_4", "rbVeterinari")
+        Dim f = My.MyProject.Forms.frmMain
+        Assert.NotNull(Carica(nonPdf))
+        ' Il file è caricato, pdftotext non lo converte: niente convertito.txt e la finestra resta aperta.
+        Dim mese As String = Path.Combine(server.Radice, "public_html", "admin", "bustepaga_veterinari", "Marzo-" & Date.Today.Year)
+        Assert.True(File.Exists(Path.Combine(mese, Path.GetFileName(nonPdf))))
+        Assert.False(File.Exists(Path.Combine(mese, "convertito.txt")))
+        Assert.False(f.IsDisposed)
+        Assert.True(f.btnUpload.Enabled)
+        For Each temporaneo In {"convertito.txt", "pdftotext.exe", Path.GetFileName(nonPdf)}
+            Assert.False(File.Exists(Path.Combine(Application.StartupPath, temporaneo)), temporaneo)
+        Next
+        f.Close()
+        File.Delete(nonPdf)
     End Sub
 End Class

@@ -20,6 +20,21 @@ Namespace My
                 Return CType(Me("ServerFtp"), String)
             End Get
         End Property
+
+        '''<summary>Utente e password del server FTP: solo nel file di configurazione, non nel programma.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()> _
+        Public ReadOnly Property UtenteFtp() As String
+            Get
+                Return CType(Me("UtenteFtp"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()> _
+        Public ReadOnly Property PasswordFtp() As String
+            Get
+                Return CType(Me("PasswordFtp"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
