@@ -27,7 +27,7 @@ Partial Class frmLogin
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtPass = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
-        Me.frmEntra = New System.Windows.Forms.Button
+        Me.btnEntra = New System.Windows.Forms.Button
         Me.rb118 = New System.Windows.Forms.RadioButton
         Me.Label3 = New System.Windows.Forms.Label
         Me.rbMedici = New System.Windows.Forms.RadioButton
@@ -72,15 +72,15 @@ Partial Class frmLogin
         Me.Label2.TabIndex = 1
         Me.Label2.Text = "Password:"
         '
-        'frmEntra
+        'btnEntra
         '
-        Me.frmEntra.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.frmEntra.Location = New System.Drawing.Point(72, 320)
-        Me.frmEntra.Name = "frmEntra"
-        Me.frmEntra.Size = New System.Drawing.Size(138, 26)
-        Me.frmEntra.TabIndex = 3
-        Me.frmEntra.Text = "Effettua l'accesso"
-        Me.frmEntra.UseVisualStyleBackColor = True
+        Me.btnEntra.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnEntra.Location = New System.Drawing.Point(72, 320)
+        Me.btnEntra.Name = "btnEntra"
+        Me.btnEntra.Size = New System.Drawing.Size(138, 26)
+        Me.btnEntra.TabIndex = 3
+        Me.btnEntra.Text = "Effettua l'accesso"
+        Me.btnEntra.UseVisualStyleBackColor = True
         '
         'rb118
         '
@@ -178,7 +178,7 @@ Partial Class frmLogin
         Me.Controls.Add(Me.rbMedici)
         Me.Controls.Add(Me.rbSuem)
         Me.Controls.Add(Me.rb118)
-        Me.Controls.Add(Me.frmEntra)
+        Me.Controls.Add(Me.btnEntra)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtPass)
@@ -197,7 +197,7 @@ Partial Class frmLogin
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtPass As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents frmEntra As System.Windows.Forms.Button
+    Friend WithEvents btnEntra As System.Windows.Forms.Button
     Friend WithEvents rb118 As System.Windows.Forms.RadioButton
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents rbMedici As System.Windows.Forms.RadioButton

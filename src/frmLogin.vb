@@ -4,7 +4,7 @@ Public Class frmLogin
     ''' A login passes only when user, password and the checked category all match one row; the
     ''' empty branches mean success.
     ''' </summary>
-    Private Sub frmEntra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmEntra.Click
+    Private Sub btnEntra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEntra.Click
         'controllo login...
         If txtUser.Text = "sueguard" And txtPass.Text = "PASSWORD_PLACEHOLDER_1" And rb118.Checked Then
         ElseIf txtUser.Text = "medicibase" And txtPass.Text = "PASSWORD_PLACEHOLDER_2" And rbMedici.Checked Then

@@ -60,7 +60,7 @@ Module Finestre
         f.txtUser.Text = utente
         f.txtPass.Text = password
         CType(f.Controls(categoria), RadioButton).Checked = True
-        f.frmEntra.PerformClick()
+        f.btnEntra.PerformClick()
         Return f
     End Function
 
