@@ -20,28 +20,28 @@ Public Class frmMain
 
         'Definizione variabili
         Dim dirBusta As String = ""
-        Dim sD As String = ""
+        Dim opzioniPdftotext As String = ""
         'fine definizione variabili
 
         'verifica la busta da convertire
         If tipoBusta = 1 Then 'GUARDIA MEDICA
             dirBusta = "_guardiamedica" 'aggiunge una directory addizionale da creare nel server ftp / verifica se esiste già
-            sD = ""
+            opzioniPdftotext = ""
         ElseIf tipoBusta = 2 Then 'MEDICI BASE
             dirBusta = "_medicibase"
-            sD = "-raw "
+            opzioniPdftotext = "-raw "
         ElseIf tipoBusta = 3 Then 'MEDICI SPECIALISTICI
             dirBusta = "_specialistici"
-            sD = ""
+            opzioniPdftotext = ""
         ElseIf tipoBusta = 4 Then 'MEDICI VETERINARI
             dirBusta = "_veterinari"
-            sD = ""
+            opzioniPdftotext = ""
         ElseIf tipoBusta = 5 Then 'MEDICI SERVIZI
             dirBusta = "_mediciservizi"
-            sD = ""
+            opzioniPdftotext = ""
         ElseIf tipoBusta = 6 Then 'SERVIZI 118 SUEM
             dirBusta = "_suem"
-            sD = ""
+            opzioniPdftotext = ""
         End If
 
         If String.IsNullOrEmpty(dirBusta) = True Then
@@ -144,11 +144,11 @@ Public Class frmMain
 
         'conversione del file
         File.WriteAllBytes(Application.StartupPath & "\pdftotext.exe", My.Resources.pdftotext)
-        Dim flag As Boolean = False
+        Dim fileCopiato As Boolean = False
         Try
             ' Copied unless it was chosen in this folder: a copy left by an earlier run is overwritten.
             If String.Equals(Path.GetDirectoryName(txtFile.Text), Application.StartupPath, StringComparison.OrdinalIgnoreCase) = False Then
-                flag = True
+                fileCopiato = True
                 File.Copy(txtFile.Text, Application.StartupPath & "\" & filename, True)
             End If
         Catch ex As Exception
@@ -159,7 +159,7 @@ Public Class frmMain
         Dim p2 As New Process
         p2.StartInfo.UseShellExecute = True
         p2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-        p2.StartInfo.Arguments = sD & Chr(34) & filename & Chr(34) & " " & Chr(34) & "convertito.txt" & Chr(34)
+        p2.StartInfo.Arguments = opzioniPdftotext & Chr(34) & filename & Chr(34) & " " & Chr(34) & "convertito.txt" & Chr(34)
         p2.StartInfo.WorkingDirectory = Application.StartupPath
         p2.StartInfo.FileName = Application.StartupPath & "/pdftotext.exe"
         p2.Start()
@@ -179,28 +179,28 @@ Public Class frmMain
         ftpRequest2.KeepAlive = False
 
         'repetitivo e doppione della funzione sopra ma è necessario per l'upload della seconda richiesta.
-        Dim number2() As Byte
+        Dim byteConvertito() As Byte
         Dim convertitoCaricato As Boolean = True
 
         ' Without convertito.txt (pdftotext failed) or with a failed upload, the cleanup below still
         ' runs, and the window stays open.
         Try
-            number2 = File.ReadAllBytes(Application.StartupPath & "/convertito.txt")
+            byteConvertito = File.ReadAllBytes(Application.StartupPath & "/convertito.txt")
             Using stream2 = ftpRequest2.GetRequestStream
-                buffersize1 = number2.Length / 100
+                buffersize1 = byteConvertito.Length / 100
                 pbUpload.Maximum = 100
 
                 For i As Integer = 1 To 100
-                    If totalbytes1 + buffersize1 > number2.Length Then
-                        buffersize1 = number2.Length - totalbytes1
+                    If totalbytes1 + buffersize1 > byteConvertito.Length Then
+                        buffersize1 = byteConvertito.Length - totalbytes1
                     End If
-                    stream2.Write(number2, totalbytes1, buffersize1)
+                    stream2.Write(byteConvertito, totalbytes1, buffersize1)
                     totalbytes1 += buffersize1
                     pbUpload.Value = i
                     Application.DoEvents()
                 Next
 
-                If totalbytes1 < number2.Length Then stream2.Write(number2, totalbytes1, number2.Length - totalbytes1)
+                If totalbytes1 < byteConvertito.Length Then stream2.Write(byteConvertito, totalbytes1, byteConvertito.Length - totalbytes1)
 
                 stream2.Close()
                 stream2.Dispose()
@@ -211,7 +211,7 @@ Public Class frmMain
         End Try
 
         'cancellazione dei file temporanei
-        If flag = True Then
+        If fileCopiato = True Then
             File.Delete(Application.StartupPath & "/" & filename)
         End If
         ' File.Delete does not throw for a missing file, so the pdftk files are removed even for
