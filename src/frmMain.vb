@@ -88,7 +88,7 @@ Public Class frmMain
             Dim p As New Process
             p.StartInfo.UseShellExecute = True
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            p.StartInfo.Arguments = Chr(34) & txtFile.Text & Chr(34) & " output " & Chr(34) & "medicibase11012013.pdf" & Chr(34)
+            p.StartInfo.Arguments = ControlChars.Quote & txtFile.Text & ControlChars.Quote & " output " & ControlChars.Quote & "medicibase11012013.pdf" & ControlChars.Quote
             p.StartInfo.WorkingDirectory = Application.StartupPath
             p.StartInfo.FileName = Application.StartupPath & "/pdftk.exe"
             File.Delete(Application.StartupPath & "\medicibase11012013.pdf")
@@ -159,7 +159,7 @@ Public Class frmMain
         Dim p2 As New Process
         p2.StartInfo.UseShellExecute = True
         p2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-        p2.StartInfo.Arguments = opzioniPdftotext & Chr(34) & filename & Chr(34) & " " & Chr(34) & "convertito.txt" & Chr(34)
+        p2.StartInfo.Arguments = opzioniPdftotext & ControlChars.Quote & filename & ControlChars.Quote & " " & ControlChars.Quote & "convertito.txt" & ControlChars.Quote
         p2.StartInfo.WorkingDirectory = Application.StartupPath
         p2.StartInfo.FileName = Application.StartupPath & "/pdftotext.exe"
         p2.Start()

@@ -7,7 +7,7 @@ Module PdfTools
         Dim nome As String = IO.Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs()(0))
         Dim argomenti As String = ""
         For Each a As String In args
-            argomenti &= " " & Chr(34) & a & Chr(34)
+            argomenti &= " " & ControlChars.Quote & a & ControlChars.Quote
         Next
         Dim p As New Process
         p.StartInfo.UseShellExecute = False
